@@ -514,8 +514,9 @@ Public Class itemBoxList
         '------------------------------------------------------------------------------
         ' Split関数を使用し、行、単位ごとに解析
         '------------------------------------------------------------------------------
-        lines = Split(itemData, vbCrLf)
-        ' Lines are split on CRLF, which a multiline TextBox produces.
+        lines = Split(Replace(itemData, vbCrLf, vbLf), vbLf)
+        ' A multiline TextBox gives CRLF on Windows and LF alone under Mono, so CRLF is turned
+        ' into LF and lines are split on LF.
         num = 0
         For i = 0 To lines.Length - 1
             ' スペース行は無視
