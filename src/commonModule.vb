@@ -54,7 +54,7 @@ Public Module commonModule
 
         Dim valid As Boolean = data.Length >= SLOT_TABLE + 12
         For i = 0 To 2
-            If valid Then valid = BitConverter.ToUInt32(data, SLOT_TABLE + i * 4) + CLng(ITEMBOX_END) <= data.Length
+            If valid Then valid = slotAddress(data, i) + ITEMBOX_END <= data.Length
         Next
         If Not valid Then
             MsgBox("セーブデータではありません" & vbCrLf & fileName, MsgBoxStyle.Exclamation)
@@ -70,9 +70,14 @@ Public Module commonModule
     ''' </summary>
     Public Sub getPlayerSlotAddress()
         For i = 0 To 2
-            __slot(i) = BitConverter.ToUInt32(__buffer, SLOT_TABLE + i * 4)
+            __slot(i) = slotAddress(__buffer, i)
         Next
     End Sub
+
+    ' Slot i's start offset (0-based) from the save's slot table.
+    Private Function slotAddress(data() As Byte, i As Integer) As Long
+        Return BitConverter.ToUInt32(data, SLOT_TABLE + i * 4)
+    End Function
 
     ''' <summary>
     ''' プレイヤー名（スロット先頭32バイト、UTF-8、0終端）。未使用スロットは ""。
