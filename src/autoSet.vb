@@ -48,7 +48,8 @@ Public Class autoSet
                     syncBoxNo = syncBoxNo + (itemNoTo - itemNoFr) + 1
                     itemNoFr = 0
                     itemNoTo = 0
-                Else
+                ElseIf numStr <> "" Then
+                    ' An empty entry (",," or a trailing comma) sets nothing and takes no box.
                     setItemId(syncBoxNo, Val(numStr), Val(numStr))
                     numStr = ""
                     syncBoxNo = syncBoxNo + 1

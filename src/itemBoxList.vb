@@ -113,9 +113,9 @@ Public Class itemBoxList
         End If
 
         ' IDを直接いれた？
-        If DataGridView1(1, e.RowIndex).Value <> 0 And e.ColumnIndex = 1 Then
-            ' Full-width digits are narrowed before Val. Any ID outside 0 to _itemId.Length - 1
-            ' becomes 0, the empty slot.
+        If e.ColumnIndex = 1 Then
+            ' Full-width digits are narrowed before Val, and text that is not a number gives 0. Any
+            ' ID outside 0 to _itemId.Length - 1 becomes 0, the empty slot.
             wid = Val(StrConv(DataGridView1(1, e.RowIndex).Value, VbStrConv.Narrow))
 
             ' IDの範囲外？

@@ -117,6 +117,9 @@ Public Class JobTests
                      dialog.TextBox2.Text = "30"
                      dialog.Button2.PerformClick()
                      Assert.Equal({"1|回復薬|30", "0|空き|0", "5|漢方薬|30"}, {Row(grid, 0), Row(grid, 1), Row(grid, 9)})
+                     dialog.TextBox1.Text = "20:1,,2,"
+                     dialog.Button1.PerformClick()
+                     Assert.Equal({"1|回復薬|99", "2|回復薬グレート|99", "0|空き|0"}, Enumerable.Range(19, 3).Select(Function(r) Row(grid, r)))
                      dialog.Close()
                  End Sub)
 

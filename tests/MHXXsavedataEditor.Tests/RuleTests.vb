@@ -35,6 +35,8 @@ Public Class RuleTests
     <Theory>
     <InlineData(1, 1, "3", "3|秘薬|99", "3|99")>
     <InlineData(0, 1, "9999", "0|空き|0", "0|0")>
+    <InlineData(0, 1, "0", "0|空き|0", "0|0")>
+    <InlineData(0, 1, "abc", "0|空き|0", "0|0")>
     <InlineData(1, 2, "解毒薬", "4|解毒薬|99", "4|99")>
     <InlineData(0, 2, "未知", "1|未知|10", "1|10")>
     <InlineData(0, 4, "150", "1|回復薬|99", "1|99")>
