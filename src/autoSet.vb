@@ -75,7 +75,7 @@ Public Class autoSet
                 Exit For
             End If
             _itemIdArr(p) = i       'コレクションにセット
-            _itemNmArr(p) = itemBoxLst.getMaxCnt()
+            _itemCntArr(p) = itemBoxLst.getMaxCnt()
             If _itemNm.Length <= i Then
                 itemNm = "未定義 m(_ _)m"
             Else
@@ -83,7 +83,7 @@ Public Class autoSet
             End If
             dgv(1, p).Value = i         'グリッドにIDをセット
             dgv(2, p).Value = itemNm    'グリッドに名前をセット
-            dgv(4, p).Value = _itemNmArr(p)
+            dgv(4, p).Value = _itemCntArr(p)
             ofst = ofst + 1
         Next
     End Sub
@@ -99,7 +99,7 @@ Public Class autoSet
                 For i As Integer = 0 To 1400 - 1
                     ' Slots holding ID 0 count as empty and keep their count.
                     If _itemIdArr(i) <> 0 Then
-                        _itemNmArr(i) = setCnt
+                        _itemCntArr(i) = setCnt
                         dgv(4, i).Value = setCnt
                     End If
                 Next

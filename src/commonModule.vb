@@ -15,7 +15,7 @@ Public Module commonModule
 
     ' アイテムボックス 1400個（ID と 個数）
     Public _itemIdArr(1399) As Integer
-    Public _itemNmArr(1399) As Integer
+    Public _itemCntArr(1399) As Integer
 
     ' アイテムマスタ（index = アイテムID）
     Public _itemId() As String = {}

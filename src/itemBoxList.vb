@@ -77,7 +77,7 @@ Public Class itemBoxList
             If itemSearch._selectedItemId <> "" Then
                 ' Assigning cell values does not raise CellEndEdit. The forced edit cycle on the
                 ' count cell below raises it, and that is where the ID and count reach _itemIdArr
-                ' and _itemNmArr.
+                ' and _itemCntArr.
                 dg(1, e.RowIndex).Value = itemSearch._selectedItemId
                 dg(2, e.RowIndex).Value = itemSearch._selectedItemNm
                 If (IsNumeric(dg(4, e.RowIndex).Value)) Then
@@ -137,7 +137,7 @@ Public Class itemBoxList
                 DataGridView1(2, e.RowIndex).Value = wname
                 DataGridView1(4, e.RowIndex).Value = cnt
                 _itemIdArr(e.RowIndex) = wid
-                _itemNmArr(e.RowIndex) = cnt
+                _itemCntArr(e.RowIndex) = cnt
             End If
             ' Leaving here keeps the name branch from overwriting the ID that was just typed.
             Exit Sub
@@ -157,12 +157,12 @@ Public Class itemBoxList
                 DataGridView1(1, e.RowIndex).Value = wid
                 DataGridView1(4, e.RowIndex).Value = cnt
                 _itemIdArr(e.RowIndex) = wid
-                _itemNmArr(e.RowIndex) = cnt
+                _itemCntArr(e.RowIndex) = cnt
             End If
             Exit Sub
         Else
             DataGridView1(4, e.RowIndex).Value = cnt
-            _itemNmArr(e.RowIndex) = cnt
+            _itemCntArr(e.RowIndex) = cnt
         End If
     End Sub
 
@@ -238,7 +238,7 @@ Public Class itemBoxList
             DataGridView1(2, dg.CurrentCell.RowIndex).Value = _itemNm(0)
             DataGridView1(4, dg.CurrentCell.RowIndex).Value = 0
             _itemIdArr(dg.CurrentCell.RowIndex) = 0
-            _itemNmArr(dg.CurrentCell.RowIndex) = 0
+            _itemCntArr(dg.CurrentCell.RowIndex) = 0
             ' 1399 is the last row, so the cursor stays put there.
             If (dg.CurrentCell.RowIndex < 1399) Then
                 dg.CurrentCell = dg(dg.CurrentCell.ColumnIndex, dg.CurrentCell.RowIndex + 1)
@@ -277,11 +277,11 @@ Public Class itemBoxList
         dg = DataGridView1
         dg.Rows.Clear()
         '----------------------------------------------------------------------------------
-        ' _itemIdArr() _itemNmArr() モンハンのアイテムボックスに保存できるサイズ1400個
+        ' _itemIdArr() _itemCntArr() モンハンのアイテムボックスに保存できるサイズ1400個
         '----------------------------------------------------------------------------------
         For i = 0 To 1399
             wid = _itemIdArr(i)     ' ID
-            num = _itemNmArr(i)     ' 個数
+            num = _itemCntArr(i)     ' 個数
             ' An ID missing from _itemId is shown with a placeholder name. Its ID and count stay
             ' in the arrays and are written back unchanged unless edited.
             index = Array.IndexOf(_itemId, wid)
@@ -302,7 +302,7 @@ Public Class itemBoxList
         Dim bpos As Long
         Dim pos As Long
         Dim i, j As Integer
-        Dim bitdata, work, itemid, itemnm As String
+        Dim bitdata, work, itemid, itemcnt As String
         Dim num As UInt32
 
         '----------------------------------------------------------------------------------
@@ -339,9 +339,9 @@ Public Class itemBoxList
                 ' j = 0 the ID is characters 140–151 and the count 133–139. For j = 1 both move 19
                 ' characters left: ID 121–132, count 114–120.
                 itemid = bitdata.Substring(152 - 19 * j - 12, 12)
-                itemnm = bitdata.Substring(152 - 19 * j - 19, 7)
+                itemcnt = bitdata.Substring(152 - 19 * j - 19, 7)
                 _itemIdArr(pos) = Convert.ToInt32(itemid, 2)
-                _itemNmArr(pos) = Convert.ToInt32(itemnm, 2)
+                _itemCntArr(pos) = Convert.ToInt32(itemcnt, 2)
                 pos += 1
             Next
         Next
@@ -377,7 +377,7 @@ Public Class itemBoxList
                 ' buffer2list.
                 bitdata = work.Substring(work.Length - 12, 12) + bitdata
 
-                work = "0000000" & Convert.ToString(_itemNmArr(pos), 2)
+                work = "0000000" & Convert.ToString(_itemCntArr(pos), 2)
                 bitdata = work.Substring(work.Length - 7, 7) + bitdata
                 pos += 1
             Next
@@ -451,10 +451,10 @@ Public Class itemBoxList
                 ' When checked, every parsed count is replaced by 40.
                 If CB_40.Checked Then
                     DataGridView1(4, rowPos + i).Value = 40
-                    _itemNmArr(rowPos + i) = 40
+                    _itemCntArr(rowPos + i) = 40
                 Else
                     DataGridView1(4, rowPos + i).Value = wcnt(i)
-                    _itemNmArr(rowPos + i) = wcnt(i)
+                    _itemCntArr(rowPos + i) = wcnt(i)
                 End If
             End If
         Next

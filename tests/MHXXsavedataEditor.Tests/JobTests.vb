@@ -81,7 +81,7 @@ Public Class JobTests
                      search.Button3.PerformClick()
                  End Sub)
 
-        Assert.Equal({2, 99}, {_itemIdArr(5), _itemNmArr(5)})
+        Assert.Equal({2, 99}, {_itemIdArr(5), _itemCntArr(5)})
     End Sub
 
     <Theory>
@@ -99,7 +99,7 @@ Public Class JobTests
                      Assert.Equal({"1|回復薬|20", "3|秘薬|7", "0|空き|0"}, {Row(grid, 4), Row(grid, 5), Row(grid, 6)})
                  End Sub)
 
-        Assert.Equal({1, 20, 3, 7}, {_itemIdArr(4), _itemNmArr(4), _itemIdArr(5), _itemNmArr(5)})
+        Assert.Equal({1, 20, 3, 7}, {_itemIdArr(4), _itemCntArr(4), _itemIdArr(5), _itemCntArr(5)})
     End Sub
 
     <Fact>
@@ -123,7 +123,7 @@ Public Class JobTests
                      dialog.Close()
                  End Sub)
 
-        Assert.Equal({1, 30, 0, 0, 7, 30}, {_itemIdArr(0), _itemNmArr(0), _itemIdArr(1), _itemNmArr(1), _itemIdArr(11), _itemNmArr(11)})
+        Assert.Equal({1, 30, 0, 0, 7, 30}, {_itemIdArr(0), _itemCntArr(0), _itemIdArr(1), _itemCntArr(1), _itemIdArr(11), _itemCntArr(11)})
     End Sub
 End Class
 

@@ -48,7 +48,7 @@ Public Class RuleTests
                      Assert.Equal(shown, Row(editor.DataGridView1, r))
                  End Sub)
 
-        Assert.Equal(stored, _itemIdArr(r) & "|" & _itemNmArr(r))
+        Assert.Equal(stored, _itemIdArr(r) & "|" & _itemCntArr(r))
     End Sub
 
     <Fact>
