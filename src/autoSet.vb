@@ -1,5 +1,5 @@
 Public Class autoSet
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_cancel.Click
+    Private Sub Button_cancel_Click(sender As Object, e As EventArgs) Handles Button_cancel.Click
         Me.Close()
     End Sub
 
@@ -88,7 +88,7 @@ Public Class autoSet
         Next
     End Sub
 
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim itemBoxLst As itemBoxList = CType(Me.Owner, itemBoxList)
         Dim dgv As DataGridView = itemBoxLst.DataGridView1
         Dim setNum As String = TextBox2.Text
