@@ -333,7 +333,6 @@ Public Class itemBoxList
             ' アイテム数量（7bit  0～127）
             '------------------------------------------------------------------
             '
-            j = 0
             For j = 0 To 7
                 ' Within each 19-bit entry the ID is the low 12 bits and the count the next 7. For
                 ' j = 0 the ID is characters 140–151 and the count 133–139. For j = 1 both move 19
@@ -388,7 +387,7 @@ Public Class itemBoxList
                     ' Byte j is cut from the right end, so j = 0 is the lowest 8 bits, the same
                     ' order buffer2list reads them in.
                     work = bitdata.Substring(bitdata.Length - j * 8 - 8, 8)
-                    __buffer(bpos + 0) = Convert.ToInt32(work, 2)
+                    __buffer(bpos) = Convert.ToInt32(work, 2)
                     bpos += 1
                     wpos += 1
                 End If

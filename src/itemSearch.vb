@@ -43,7 +43,7 @@ Public Class itemSearch
         Select Case _targetMode
             Case 1
                 'アイテム名
-                Dim i As Integer, wk() As String
+                Dim i As Integer
                 ' _itemNm and _itemId are read at the same index, so both must hold at least
                 ' _itemCount entries in matching order.
                 For i = 0 To _itemCount - 1
@@ -114,8 +114,6 @@ Public Class itemSearch
         End Select
 
         'DBバインド
-        Dim displayLevel As New ListBox
-
         With Me.ListBoxItem
             ' Members are set before DataSource so the list shows the Display column as soon as it
             ' is bound.
