@@ -184,7 +184,7 @@ Public Class mainForm
     ''' <remarks></remarks>
     Private Sub Button_player_Click(sender As Object, e As EventArgs) Handles Button_player.Click
 
-        Dim imagemanager = My.Resources.MHXX_item
+        Dim itemList = My.Resources.MHXX_item
 
     End Sub
 
