@@ -281,7 +281,7 @@ Public Class itemBoxList
         '----------------------------------------------------------------------------------
         For i = 0 To 1399
             wid = _itemIdArr(i)     ' ID
-            num = _itemCntArr(i)     ' 個数
+            num = _itemCntArr(i)    ' 個数
             ' An ID missing from _itemId is shown with a placeholder name. Its ID and count stay
             ' in the arrays and are written back unchanged unless edited.
             index = Array.IndexOf(_itemId, wid)
